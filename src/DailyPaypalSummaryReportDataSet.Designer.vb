@@ -1251,3 +1251,42 @@ Public Class DailyPaypalSummaryReportDataSet
         End Property
     End Class
 End Class
+
+Namespace DailyPaypalSummaryReportDataSetTableAdapters
+    
+    '''<summary>
+    '''Fills DailyPaypalSummaryDataTable from the shop database on My.Settings.ConnString: the
+    '''order lines, with their order's amounts, of the orders placed on a day or in a month.
+    '''</summary>
+    Partial Public Class DailyPaypalSummaryTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        Private Const strSelect As String = "SELECT orders.id AS OrderID, orders.fldSubtotal, orders.fldTax, ISNULL(orders.fldShippingAmount, 0.0) AS fldShipping, " & _
+            "orders.fldTotal, orders.fldShipDate, orders.fldCarrier, orders.fldMethod, orders.fldDelivery, orders.fldFirst, orders.fldLast, " & _
+            "orders.fldStatus, orders.fldDiscount, orders.fldTimeStamp, " & _
+            "CAST(ISNULL((SELECT MAX(CAST(shipments.fldWholesaleShipment AS int)) FROM shipments WHERE shipments.fldOrder=orders.id), 0) AS bit) AS fldWholesaleShipment, " & _
+            "orders.fldShipFirst, orders.fldShipLast, orders.fldShipCompany, orderitems.fldQuantity, products.fldName " & _
+            "FROM orders INNER JOIN orderitems ON orderitems.fldOrder=orders.id LEFT JOIN products ON orderitems.fldProduct=products.id WHERE "
+        
+        ' The day runs from its midnight up to the next midnight.
+        Public Function FillByDate(ByVal dataTable As DailyPaypalSummaryReportDataSet.DailyPaypalSummaryDataTableDataTable, ByVal OrderDate As Date) As Integer
+            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "orders.fldTimeStamp>=@Date AND orders.fldTimeStamp<@NextDate ORDER BY orders.id, orderitems.id")
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Date", SqlDbType.DateTime)).Value = OrderDate.Date
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@NextDate", SqlDbType.DateTime)).Value = OrderDate.Date.AddDays(1)
+            Return Fill(dataTable, cmd)
+        End Function
+        
+        Public Function FillByMonthYear(ByVal dataTable As DailyPaypalSummaryReportDataSet.DailyPaypalSummaryDataTableDataTable, ByVal OrderMonth As Integer, ByVal OrderYear As Integer) As Integer
+            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "MONTH(orders.fldTimeStamp)=@Month AND YEAR(orders.fldTimeStamp)=@Year ORDER BY orders.id, orderitems.id")
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Month", SqlDbType.Int)).Value = OrderMonth
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", SqlDbType.Int)).Value = OrderYear
+            Return Fill(dataTable, cmd)
+        End Function
+        
+        Private Function Fill(ByVal dataTable As Global.System.Data.DataTable, ByVal cmd As Global.System.Data.SqlClient.SqlCommand) As Integer
+            cmd.Connection = New Global.System.Data.SqlClient.SqlConnection(Global.WeldeVio.My.MySettings.Default.ConnString)
+            dataTable.Clear()
+            Return New Global.System.Data.SqlClient.SqlDataAdapter(cmd).Fill(dataTable)
+        End Function
+    End Class
+End Namespace

@@ -625,3 +625,42 @@ Public Class DailySummaryReportDataSet
         End Property
     End Class
 End Class
+
+Namespace DailySummaryReportDataSetTableAdapters
+    
+    '''<summary>
+    '''Fills DailySummaryRpt from the shop database on My.Settings.ConnString: the units of each
+    '''product on the paid orders of a ship date or month, split by wholesale and retail.
+    '''</summary>
+    Partial Public Class DailySummaryRptTableAdapter
+        Inherits Global.System.ComponentModel.Component
+        
+        ' An order counts as wholesale when any of its shipments rows is.
+        Private Const strSelect As String = "SELECT products.fldName AS ProductName, SUM(orderitems.fldQuantity) AS FlavorTotal, " & _
+            "CAST(ISNULL(w.Wholesale, 0) AS bit) AS fldWholesaleShipment " & _
+            "FROM orders INNER JOIN orderitems ON orderitems.fldOrder=orders.id INNER JOIN products ON orderitems.fldProduct=products.id " & _
+            "LEFT JOIN (SELECT fldOrder, MAX(CAST(fldWholesaleShipment AS int)) AS Wholesale FROM shipments GROUP BY fldOrder) AS w ON w.fldOrder=orders.id " & _
+            "WHERE orders.fldStatus='Paid' AND "
+        
+        Private Const strGroup As String = " GROUP BY products.fldName, w.Wholesale ORDER BY products.fldName"
+        
+        Public Function FillByShipDate(ByVal dataTable As DailySummaryReportDataSet.DailySummaryRptDataTable, ByVal ShipDate As String) As Integer
+            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "orders.fldShipDate=@ShipDate" & strGroup)
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ShipDate", SqlDbType.VarChar)).Value = ShipDate
+            Return Fill(dataTable, cmd)
+        End Function
+        
+        Public Function FillByMonthAndYear(ByVal dataTable As DailySummaryReportDataSet.DailySummaryRptDataTable, ByVal ShipMonth As Integer, ByVal ShipYear As Integer) As Integer
+            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "MONTH(orders.fldShipDate)=@Month AND YEAR(orders.fldShipDate)=@Year" & strGroup)
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Month", SqlDbType.Int)).Value = ShipMonth
+            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", SqlDbType.Int)).Value = ShipYear
+            Return Fill(dataTable, cmd)
+        End Function
+        
+        Private Function Fill(ByVal dataTable As Global.System.Data.DataTable, ByVal cmd As Global.System.Data.SqlClient.SqlCommand) As Integer
+            cmd.Connection = New Global.System.Data.SqlClient.SqlConnection(Global.WeldeVio.My.MySettings.Default.ConnString)
+            dataTable.Clear()
+            Return New Global.System.Data.SqlClient.SqlDataAdapter(cmd).Fill(dataTable)
+        End Function
+    End Class
+End Namespace

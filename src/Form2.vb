@@ -25,7 +25,7 @@ Public Class Form2
         BatchShipments()
 
         'Clean Up
-        If My.Settings.UseCorkyAcctForExpress = "True" Then
+        If My.Settings.UsePelrorioAcctForExpress = "True" Then
             ' This runs after BatchShipments so it only sees the express orders that the batch
             ' left unshipped.
             SendExpressOrdersToCorky()
@@ -524,7 +524,7 @@ Public Class Form2
         '----------------------------------
         Try
             'check to see if corky is using this account
-            If My.Settings.UseCorkyAcctForExpress = "True" Then
+            If My.Settings.UsePelrorioAcctForExpress = "True" Then
                 ' While the express partner setting is on, only ground (FDXG) orders get labels
                 ' here. Express (FDXE) orders stay unshipped so the partner step that runs after
                 ' this can pick them up.
@@ -1111,7 +1111,7 @@ Public Class Form2
     End Sub
 
     ''' <summary>
-    ''' Returns fldShipDetail of the N-th row (1-based) in the order the reader returns them. A NULL
+    ''' Returns fldShipDetail of the N-th row (1-based) in CreateShipments' package order. A NULL
     ''' value gives "", as does a number past the last row. Errors are logged and give "".
     ''' </summary>
     Protected Function GetShipDetailField(ByVal OrderID As String, ByVal ShipmentNumber As Long) As String
@@ -1124,7 +1124,7 @@ Public Class Form2
         strReturnValue = ""
         Try
             'Sort so that the smallest is first and then get the correct ship detail data based on the ShipmentNumber
-            cmdGetShipDetail.CommandText = "SELECT ISNULL(fldShipDetail,'') AS ShipDetail FROM Shipments WHERE fldOrder=@OrderID"
+            cmdGetShipDetail.CommandText = "SELECT ISNULL(fldShipDetail,'') AS ShipDetail FROM Shipments WHERE fldOrder=@OrderID ORDER BY fldweight,id"
             cmdGetShipDetail.Parameters.Add(New SqlParameter("@OrderID", SqlDbType.BigInt)).Value = OrderID
             cmdGetShipDetail.Connection = cnn
             cnn.Open()
