@@ -1178,39 +1178,3 @@ Public Class MonthlyOrderSummaryDataSet
     
     Public Delegate Sub MonthlyOrderSummaryRowChangeEventHandler(ByVal sender As Object, ByVal e As MonthlyOrderSummaryRowChangeEvent)
 End Class
-
-Namespace MonthlyOrderSummaryDataSetTableAdapters
-    
-    '''<summary>
-    '''Fills MonthlyOrderSummary from the shop database on My.Settings.ConnString: one row per
-    '''order shipped on a ship date or in a month, with the carrier's net charge as fldShipping.
-    '''</summary>
-    Partial Public Class MonthlyOrderSummaryTableAdapter
-        Inherits Global.System.ComponentModel.Component
-        
-        Private Const strSelect As String = "SELECT orders.id AS OrderID, orders.fldSubtotal, orders.fldTax, ISNULL(orders.fldShippingAmount, 0.0) AS fldShipping, " & _
-            "orders.fldTotal, orders.fldShipDate, orders.fldCarrier, orders.fldMethod, orders.fldDelivery, orders.fldFirst, orders.fldLast, " & _
-            "orders.fldStatus, orders.fldDiscount, orders.fldTimeStamp, " & _
-            "CAST(ISNULL((SELECT MAX(CAST(shipments.fldWholesaleShipment AS int)) FROM shipments WHERE shipments.fldOrder=orders.id), 0) AS bit) AS fldWholesaleShipment, " & _
-            "orders.fldShipFirst, orders.fldShipLast, orders.fldShipCompany FROM orders WHERE orders.fldShipped=1 AND "
-        
-        Public Function FillByShipDate(ByVal dataTable As MonthlyOrderSummaryDataSet.MonthlyOrderSummaryDataTable, ByVal ShipDate As String) As Integer
-            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "orders.fldShipDate=@ShipDate ORDER BY orders.id")
-            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@ShipDate", SqlDbType.VarChar)).Value = ShipDate
-            Return Fill(dataTable, cmd)
-        End Function
-        
-        Public Function FillByShipMonthAndYear(ByVal dataTable As MonthlyOrderSummaryDataSet.MonthlyOrderSummaryDataTable, ByVal ShipMonth As Integer, ByVal ShipYear As Integer) As Integer
-            Dim cmd As New Global.System.Data.SqlClient.SqlCommand(strSelect & "MONTH(orders.fldShipDate)=@Month AND YEAR(orders.fldShipDate)=@Year ORDER BY orders.id")
-            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Month", SqlDbType.Int)).Value = ShipMonth
-            cmd.Parameters.Add(New Global.System.Data.SqlClient.SqlParameter("@Year", SqlDbType.Int)).Value = ShipYear
-            Return Fill(dataTable, cmd)
-        End Function
-        
-        Private Function Fill(ByVal dataTable As Global.System.Data.DataTable, ByVal cmd As Global.System.Data.SqlClient.SqlCommand) As Integer
-            cmd.Connection = New Global.System.Data.SqlClient.SqlConnection(Global.WeldeVio.My.MySettings.Default.ConnString)
-            dataTable.Clear()
-            Return New Global.System.Data.SqlClient.SqlDataAdapter(cmd).Fill(dataTable)
-        End Function
-    End Class
-End Namespace

@@ -19,6 +19,8 @@ Public Class JobTests
         Assert.Contains("Batch Ended", LogText())
         Assert.Contains("Daily Shipment Summary", ReportText("DailyShipSummaryReport_2026-12-15.pdf"))
         Assert.True(File.Exists("reports/DailyFedexAuditReport_2026-12-15.pdf"))
+        Assert.False(File.Exists("reports/DailyPaypalSummaryReport_2026-12-14.pdf"))
+        Assert.False(File.Exists("reports/MonthlyShipSummaryReport_11-2026.pdf"))
         Assert.Contains("Daily Fedex Audit", Subjects(Settings.MonthlySummaryEmail))
         Assert.Contains("Your order has shipped", Subjects("ann@customer.example"))
     End Sub

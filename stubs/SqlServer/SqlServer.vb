@@ -38,7 +38,6 @@ Module SqlServer
 
         SqliteFunction.RegisterFunction(GetType(SqlYear))
         SqliteFunction.RegisterFunction(GetType(SqlMonth))
-        SqliteFunction.RegisterFunction(GetType(SqlDay))
 
         If Not File.Exists(args(1)) Then
             CreateDatabase(args(1), args(2))
@@ -124,7 +123,7 @@ Module SqlServer
 
     ''' <summary>
     ''' The few T-SQL spellings SQLite doesn't take. RTRIM, LTRIM, LEFT JOIN and table names in any
-    ''' case already work there; MONTH, YEAR and DAY are registered as functions.
+    ''' case already work there; MONTH and YEAR are registered as functions.
     ''' </summary>
     Public Function ToSqlite(ByVal strStatement As String) As String
         Dim strSql As String = strStatement
@@ -137,12 +136,11 @@ Module SqlServer
 
         ' ISNULL is an operator keyword in SQLite; the function is called IFNULL there.
         strSql = Regex.Replace(strSql, "\bISNULL\s*\(", "IFNULL(", RegexOptions.IgnoreCase)
-        strSql = Regex.Replace(strSql, "\bGETDATE\s*\(\s*\)", "datetime('now','localtime')", RegexOptions.IgnoreCase)
         Return strSql
     End Function
 
     ''' <summary>
-    ''' For MONTH(), YEAR() and DAY(): datetimes are kept as text such as '2026-12-15 10:30:00' or
+    ''' For MONTH() and YEAR(): datetimes are kept as text such as '2026-12-15 10:30:00' or
     ''' '2026-12-15'. What isn't a date gives NULL, as an exception can't leave a SQLite callback.
     ''' </summary>
     Public Function DatePartOf(ByVal objValue As Object, ByVal strPart As String) As Object
@@ -154,10 +152,8 @@ Module SqlServer
         Select Case strPart
             Case "Y"
                 Return dtValue.Year
-            Case "M"
-                Return dtValue.Month
             Case Else
-                Return dtValue.Day
+                Return dtValue.Month
         End Select
     End Function
 
@@ -456,8 +452,7 @@ Class TdsConnection
 
     ''' <summary>
     ''' Reads one parameter (TYPE_INFO and value) into what SQLite is given for it: datetimes as
-    ''' text "yyyy-MM-dd HH:mm:ss" as they are kept in the database, bits as 1/0, decimals as
-    ''' doubles.
+    ''' text "yyyy-MM-dd HH:mm:ss" as they are kept in the database, bits as 1/0.
     ''' </summary>
     Private Function ReadValue(ByVal bytData() As Byte, ByRef intPos As Integer) As Object
         Dim bytType As Byte = bytData(intPos)
@@ -491,32 +486,12 @@ Class TdsConnection
                     End Select
                 End If
                 intPos += intLen
-            Case &H6A, &H6C
-                ' DECIMALN, NUMERICN: maximum length, precision, scale; then length, sign, magnitude.
-                Dim bytScale As Byte = bytData(intPos + 2)
-                intLen = bytData(intPos + 3)
-                intPos += 4
-                If intLen > 0 Then
-                    Dim bytMagnitude(11) As Byte
-                    Array.Copy(bytData, intPos + 1, bytMagnitude, 0, Math.Min(12, intLen - 1))
-                    objValue = CDbl(New Decimal(BitConverter.ToInt32(bytMagnitude, 0), BitConverter.ToInt32(bytMagnitude, 4), BitConverter.ToInt32(bytMagnitude, 8), bytData(intPos) = 0, bytScale))
-                End If
-                intPos += intLen
-            Case &H28
-                ' DATEN: length, then 3 bytes of days since 0001-01-01.
-                intLen = bytData(intPos)
-                intPos += 1
-                If intLen > 0 Then
-                    objValue = New DateTime(1, 1, 1).AddDays(bytData(intPos) + bytData(intPos + 1) * 256 + bytData(intPos + 2) * 65536).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
-                End If
-                intPos += intLen
-            Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD
-                ' (N)VARCHAR, (N)CHAR, VARBINARY, BINARY: maximum length (0xFFFF: MAX, sent in PLP
-                ' chunks), the collation for text, then the value.
+            Case &HA7, &HAF, &HE7, &HEF
+                ' (N)VARCHAR, (N)CHAR: maximum length (0xFFFF: MAX, sent in PLP chunks), the
+                ' collation, then the value.
                 Dim intMax As Integer = BitConverter.ToUInt16(bytData, intPos)
                 Dim bytValue() As Byte = Nothing
-                intPos += 2
-                If bytType <> &HA5 AndAlso bytType <> &HAD Then intPos += 5
+                intPos += 7
                 If intMax = &HFFFF Then
                     bytValue = ReadPlp(bytData, intPos)
                 Else
@@ -529,18 +504,6 @@ Class TdsConnection
                     End If
                 End If
                 If bytValue IsNot Nothing Then objValue = DecodeValue(bytType, bytValue)
-            Case &H23, &H63, &H22
-                ' TEXT, NTEXT, IMAGE: maximum length, the collation for text, then a 4-byte length.
-                intPos += 4
-                If bytType <> &H22 Then intPos += 5
-                intLen = BitConverter.ToInt32(bytData, intPos)
-                intPos += 4
-                If intLen >= 0 Then
-                    Dim bytValue(intLen - 1) As Byte
-                    Array.Copy(bytData, intPos, bytValue, 0, intLen)
-                    intPos += intLen
-                    objValue = DecodeValue(bytType, bytValue)
-                End If
             Case Else
                 Throw New NotSupportedException("Parameter type 0x" & Hex(bytType) & " is not supported by this stand-in.")
         End Select
@@ -563,15 +526,9 @@ Class TdsConnection
     End Function
 
     Private Function DecodeValue(ByVal bytType As Byte, ByVal bytValue() As Byte) As Object
-        Select Case bytType
-            Case &HE7, &HEF, &H63
-                Return Encoding.Unicode.GetString(bytValue)
-            Case &HA7, &HAF, &H23
-                ' Written with the collation we gave at login: code page 1252.
-                Return Encoding.GetEncoding(1252).GetString(bytValue)
-            Case Else
-                Return bytValue
-        End Select
+        If bytType = &HE7 OrElse bytType = &HEF Then Return Encoding.Unicode.GetString(bytValue)
+        ' VARCHAR is written with the collation we gave at login: code page 1252.
+        Return Encoding.GetEncoding(1252).GetString(bytValue)
     End Function
 
     ''' <summary>
@@ -768,7 +725,7 @@ Class TdsConnection
     End Sub
 End Class
 
-' MONTH(), YEAR() and DAY() of T-SQL as SQLite functions.
+' MONTH() and YEAR() of T-SQL as SQLite functions.
 <SqliteFunction(Name:="YEAR", Arguments:=1, FuncType:=FunctionType.Scalar)>
 Public Class SqlYear
     Inherits SqliteFunction
@@ -782,13 +739,5 @@ Public Class SqlMonth
     Inherits SqliteFunction
     Public Overrides Function Invoke(ByVal args() As Object) As Object
         Return DatePartOf(args(0), "M")
-    End Function
-End Class
-
-<SqliteFunction(Name:="DAY", Arguments:=1, FuncType:=FunctionType.Scalar)>
-Public Class SqlDay
-    Inherits SqliteFunction
-    Public Overrides Function Invoke(ByVal args() As Object) As Object
-        Return DatePartOf(args(0), "D")
     End Function
 End Class
