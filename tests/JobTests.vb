@@ -175,9 +175,11 @@ Public Class JobTests
         RunStep("LogError", "first step")
         RunStep("LogError", "second step")
         Dim strLines() As String = File.ReadAllLines(Settings.ErrorDirectory)
+        Dim strLast As String = strLines(strLines.Length - 1)
         Assert.EndsWith(" - first step", strLines(strLines.Length - 2))
-        Assert.True(IsDate(Split(strLines(strLines.Length - 1), " - ")(0)))
-        Assert.EndsWith(" - first step" & vbCrLf & Split(strLines(strLines.Length - 1), " - ")(0) & " - second step", frm.txtLog.Text)
+        Assert.EndsWith(" - second step", strLast)
+        Assert.True(IsDate(Split(strLast, " - ")(0)))
+        Assert.EndsWith(" - first step" & vbCrLf & strLast, frm.txtLog.Text)
     End Sub
 
     <Fact>
