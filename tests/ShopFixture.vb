@@ -1,7 +1,6 @@
 ' Brings up what the program talks to, once for all the tests: the SQL Server stand-in with the
 ' shop's schema, and the mail server. The tests run in a work folder of their own, where the
 ' program's settings (src/app.config) put labels, reports, the log and the received mail.
-Imports System.Reflection
 
 <CollectionDefinition("Shop")>
 Public Class ShopCollection
@@ -11,13 +10,12 @@ End Class
 Public Class ShopFixture
     Implements IDisposable
 
-    Public ReadOnly strRoot As String
     Public ReadOnly strWork As String
     Private ReadOnly procSql As Process
     Private ReadOnly procMail As Process
 
     Public Sub New()
-        strRoot = AppDomain.CurrentDomain.BaseDirectory
+        Dim strRoot As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(strRoot, "src", "Database", "ShopDb.sql"))
             strRoot = Path.GetDirectoryName(strRoot.TrimEnd("/"c))
         Loop
