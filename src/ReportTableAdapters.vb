@@ -32,8 +32,8 @@ End Class
 Namespace DailySummaryReportDataSetTableAdapters
 
     ''' <summary>
-    ''' The units of each product on the paid orders of a ship date or month, wholesale and retail
-    ''' apart.
+    ''' The units of each product on the paid orders shipped on a ship date or in a month,
+    ''' wholesale and retail apart.
     ''' </summary>
     Public Class DailySummaryRptTableAdapter
         Inherits ReportTableAdapter
@@ -42,9 +42,9 @@ Namespace DailySummaryReportDataSetTableAdapters
             "CAST(ISNULL(w.Wholesale, 0) AS bit) AS fldWholesaleShipment " & _
             "FROM orders INNER JOIN orderitems ON orderitems.fldOrder=orders.id INNER JOIN products ON orderitems.fldProduct=products.id " & _
             "LEFT JOIN (SELECT fldOrder, MAX(CAST(fldWholesaleShipment AS int)) AS Wholesale FROM shipments GROUP BY fldOrder) AS w ON w.fldOrder=orders.id " & _
-            "WHERE orders.fldStatus='Paid' AND "
+            "WHERE orders.fldStatus='Paid' AND orders.fldShipped=1 AND "
 
-        Private Const strGroup As String = " GROUP BY products.fldName, w.Wholesale ORDER BY products.fldName"
+        Private Const strGroup As String = " GROUP BY products.fldName, ISNULL(w.Wholesale, 0) ORDER BY products.fldName"
 
         Public Function FillByShipDate(ByVal dataTable As DailySummaryReportDataSet.DailySummaryRptDataTable, ByVal ShipDate As String) As Integer
             Return Fill(dataTable, strSelect & "orders.fldShipDate=@ShipDate" & strGroup, New SqlClient.SqlParameter("@ShipDate", SqlDbType.VarChar) With {.Value = ShipDate})
