@@ -483,11 +483,12 @@ Public Class Form2
                 'Update orders table to show shipped
                 UpdateOrder2(dReader("id"))
             Loop
-            cnn.Close()
         Catch ex As Exception
             ' The Try wraps the whole loop, so one failing order ends the partner step for all the
             ' orders after it.
             LogError(ex.ToString)
+        Finally
+            cnn.Close()
         End Try
         LogError("Batch Ended (Corky Express Detail)")
     End Sub
@@ -702,12 +703,13 @@ Public Class Form2
                 End If
                 Fedexship1.Reset()
             Loop
-            cnn.Close()
         Catch ex As Exception
             LogError(ex.ToString)
             ' An error outside the per-order Try ends the whole batch, so the remaining orders
             ' wait for the next run.
             SendEmail("support@developer.example", "info@store.example", "Batch Error #3", ex.Message.ToString)
+        Finally
+            cnn.Close()
         End Try
         LogError("Batch Ended")
     End Sub
@@ -798,6 +800,7 @@ Public Class Form2
             intPackageCount += 1
 
         Loop
+        cnnShipment.Close()
         CreateShipments = intPackageCount - 1
     End Function
 
@@ -867,8 +870,6 @@ Public Class Form2
         Catch ex As Exception
             SendEmail = False
             LogError(ex.ToString)
-        Finally
-            SendEmail = True
         End Try
     End Function
 
@@ -890,12 +891,13 @@ Public Class Form2
             Dim mySmtpClient As New System.Net.Mail.SmtpClient
             mySmtpClient.Host = My.Settings.EmailHost
             mySmtpClient.Send(objMailMessage)
+            mySmtpClient.Dispose()
             Return True
         Catch ex As Exception
             SendEmailWithAttachment = False
             LogError(ex.ToString)
         Finally
-            SendEmailWithAttachment = True
+            myAttachment.Dispose()
         End Try
     End Function
 

@@ -27,6 +27,9 @@ Public Class JobTests
 
     <Fact>
     Public Sub J02_BatchBuysOneLabelPerShipmentsRowAndRecordsIt()
+        ' The batch needs two pooled connections, its order reader's and the one each helper
+        ' opens and closes, so a helper that keeps its own makes the next one wait and fail.
+        Settings("ConnString") = Settings.ConnString & ";Max Pool Size=2;Connect Timeout=3"
         AddOrder(2, "FDXG")
         AddShipment(21, 2, 10)
         AddShipment(22, 2, 20, "Wholesale box")
