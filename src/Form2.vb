@@ -382,7 +382,6 @@ Public Class Form2
         Dim cmdProduct As New SqlCommand
         Dim dReader As SqlDataReader
         Dim dReaderProduct As SqlDataReader
-        Dim ShipId As String = ""
         LogError("Batch Started (Corky Express Detail)")
 
         'Local Variables
@@ -396,7 +395,6 @@ Public Class Form2
         Dim strDeliv As String
         Dim strSubject As String
         Dim strFrom As String
-        Dim intTest As Short
         '----------------------------------
         Try
             ' This picks up paid express orders for today that are still unshipped. Each one is
@@ -449,9 +447,6 @@ Public Class Form2
                 cmdProduct.Connection = cnn
                 dReaderProduct = cmdProduct.ExecuteReader()
                 strOrderItems = ""
-                intTest = 0
-                Dim iQty As Short = 1
-                Dim intShip As Short = 0
                 'Loop through the shipments of the record so we know how many orders to key the email
                 Do While dReaderProduct.Read()
                     'Append the Product Name to the Order Items
@@ -495,7 +490,6 @@ Public Class Form2
 
     Private Sub UpdateOrder2(ByVal intId As Integer)
         Dim objCommand As New SqlCommand
-        Dim objCommand2 As New SqlCommand
         Dim objConnection As New SqlConnection(My.Settings.ConnString)
 
         Try
@@ -1276,7 +1270,6 @@ Public Class Form2
     ''' </summary>
     Private Sub UpdateOrder(ByVal intId As Integer)
         Dim objCommand As New SqlCommand
-        Dim objCommand2 As New SqlCommand
         Dim objConnection As New SqlConnection(My.Settings.ConnString)
 
         Try
@@ -1302,7 +1295,6 @@ Public Class Form2
     ''' </summary>
     Private Sub UpdateShipment(ByVal Package As Short)
         Dim objCommand As New SqlCommand
-        Dim objCommand2 As New SqlCommand
         Dim objConnection As New SqlConnection(My.Settings.ConnString)
 
         Try
