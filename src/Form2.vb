@@ -460,7 +460,7 @@ Public Class Form2
                 strBody = Replace(Replace(Replace(Replace(Replace(strBody, "##FIRSTNAME##", strShipFirst), "##LASTNAME##", strShipLast), "##SHIPCOMPANY##", strShipCompany), "##SHIPPHONE##", strShipPhone), "##SHIPADDRESS1##", strShipAddress1)
                 ' A filled second address line gets a line break after it, and a blank one is
                 ' removed so no empty line is left.
-                If Not strShipAddress2.ToString = "" Then
+                If Not strShipAddress2 = "" Then
                     strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & Chr(13) & Chr(10))
                 Else
                     strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2)
@@ -688,11 +688,11 @@ Public Class Form2
                             LogError("Order " & dReader("id") & "-" & ctr & " Shipped")
                         Next
                     Catch ex As IBizFedExDomesticlabelsException
-                        LogError(ex.Message.ToString)
-                        SendEmail("support@developer.example", "info@store.example", "Batch Error - #1 Order " & dReader("id"), ex.Message.ToString)
+                        LogError(ex.Message)
+                        SendEmail("support@developer.example", "info@store.example", "Batch Error - #1 Order " & dReader("id"), ex.Message)
                     Catch ex As Exception
                         LogError(ex.ToString)
-                        SendEmail("support@developer.example", "info@store.example", "Batch Error - #2 Order " & dReader("id"), ex.Message.ToString)
+                        SendEmail("support@developer.example", "info@store.example", "Batch Error - #2 Order " & dReader("id"), ex.Message)
                     End Try
                 End If
                 Fedexship1.Reset()
@@ -701,7 +701,7 @@ Public Class Form2
             LogError(ex.ToString)
             ' An error outside the per-order Try ends the whole batch, so the remaining orders
             ' wait for the next run.
-            SendEmail("support@developer.example", "info@store.example", "Batch Error #3", ex.Message.ToString)
+            SendEmail("support@developer.example", "info@store.example", "Batch Error #3", ex.Message)
         Finally
             cnn.Close()
         End Try
@@ -814,9 +814,8 @@ Public Class Form2
     ''' 123-4567 x89" becomes "5551234567". An empty value is returned as it came.
     ''' </summary>
     Function GetPhone(ByVal strPhone) As String
-        GetPhone = CType(strPhone, String)
         If Not strPhone = "" Then       'Remove spaces in phone numbers
-            GetPhone = Replace(Replace(Replace(Replace(CType(strPhone, String), " ", ""), "-", ""), "(", ""), ")", "")
+            GetPhone = Replace(Replace(Replace(Replace(strPhone, " ", ""), "-", ""), "(", ""), ")", "")
             If GetPhone.Length > 10 Then
                 GetPhone = GetPhone.Substring(0, 10)
             End If
@@ -948,7 +947,7 @@ Public Class Form2
                 ' One row is added per unit, numbered from 1 across the whole order, which is why
                 ' every packing line below prints a quantity of 1. For example, items of quantity
                 ' 2 and 3 give rows 1 to 5.
-                For packagesPerBox As Integer = 1 To CType(dReaderItem("fldQuantity"), Long)
+                For packagesPerBox As Integer = 1 To dReaderItem("fldQuantity")
                     dr = ShipDetail.NewRow()
                     dr("ID") = iRowNumber
                     dr("Product") = dReaderItem("fldProduct")
@@ -1083,7 +1082,7 @@ Public Class Form2
         strBody = Replace(Replace(Replace(Replace(Replace(strBody, "##FIRSTNAME##", strShipFirst), "##LASTNAME##", strShipLast), "##SHIPCOMPANY##", strShipCompany), "##SHIPPHONE##", strShipPhone), "##SHIPADDRESS1##", strShipAddress1)
         ' Blank second address lines are replaced with nothing so the sheet gets no empty line.
         ' Filled ones get a line break.
-        If Not strShipAddress2.ToString = "" Then
+        If Not strShipAddress2 = "" Then
             strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & Chr(13) & Chr(10))
         Else
             strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2)
@@ -1096,7 +1095,7 @@ Public Class Form2
         strBody = Replace(strBody, "##ZIP##", strZip)
         ' The billing phone placeholder also carries the customer email on the next line.
         strBody = Replace(strBody, "##BILLPHONE##", strHome & Chr(13) & Chr(10) & strEmailAddress)
-        If Not strAddress2.ToString = "" Then
+        If Not strAddress2 = "" Then
             strBody = Replace(strBody, "##ADDRESS2##", strAddress2 & Chr(13) & Chr(10))
         Else
             strBody = Replace(strBody, "##ADDRESS2##", strAddress2)
