@@ -450,9 +450,9 @@ Public Class Form2
                 'Loop through the shipments of the record so we know how many orders to key the email
                 Do While dReaderProduct.Read()
                     'Append the Product Name to the Order Items
-                    strOrderItems &= "Product:    " & dReaderProduct("ProductName") & Chr(13) & Chr(10)
-                    strOrderItems &= "Quantity:   " & dReaderProduct("fldQuantity") & Chr(13) & Chr(10)
-                    strOrderItems &= Chr(13) & Chr(10)
+                    strOrderItems &= "Product:    " & dReaderProduct("ProductName") & vbCrLf
+                    strOrderItems &= "Quantity:   " & dReaderProduct("fldQuantity") & vbCrLf
+                    strOrderItems &= vbCrLf
                 Loop
                 dReaderProduct.Close()
 
@@ -461,7 +461,7 @@ Public Class Form2
                 ' A filled second address line gets a line break after it, and a blank one is
                 ' removed so no empty line is left.
                 If Not strShipAddress2 = "" Then
-                    strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & Chr(13) & Chr(10))
+                    strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & vbCrLf)
                 Else
                     strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2)
                 End If
@@ -1059,8 +1059,8 @@ Public Class Form2
                     ' and 2N. For example, package 3 lists rows 5 and 6, and an order of 5 units
                     ' gives packages of 2, 2 and 1 rows.
                     If (dr("id") >= ((ShipmentNumber * 2) - 1)) And (dr("id") <= (ShipmentNumber * 2)) Then
-                        strShipString &= "Product:    " & dr("ProductName") & Chr(13) & Chr(10)
-                        strShipString &= "Quantity:   1" & Chr(13) & Chr(10)
+                        strShipString &= "Product:    " & dr("ProductName") & vbCrLf
+                        strShipString &= "Quantity:   1" & vbCrLf
                     End If
                 Next
             Else
@@ -1068,8 +1068,8 @@ Public Class Form2
                 'Uses table created earlier
                 For Each dr In ShipDetail.Rows
                     If dr("id") <= 2 Then
-                        strShipString &= "Product:    " & dr("ProductName") & Chr(13) & Chr(10)
-                        strShipString &= "Quantity:   1" & Chr(13) & Chr(10)
+                        strShipString &= "Product:    " & dr("ProductName") & vbCrLf
+                        strShipString &= "Quantity:   1" & vbCrLf
                     End If
                 Next
             End If
@@ -1083,7 +1083,7 @@ Public Class Form2
         ' Blank second address lines are replaced with nothing so the sheet gets no empty line.
         ' Filled ones get a line break.
         If Not strShipAddress2 = "" Then
-            strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & Chr(13) & Chr(10))
+            strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2 & vbCrLf)
         Else
             strBody = Replace(strBody, "##SHIPADDRESS2##", strShipAddress2)
         End If
@@ -1094,9 +1094,9 @@ Public Class Form2
         strBody = Replace(strBody, "##STATE##", strState)
         strBody = Replace(strBody, "##ZIP##", strZip)
         ' The billing phone placeholder also carries the customer email on the next line.
-        strBody = Replace(strBody, "##BILLPHONE##", strHome & Chr(13) & Chr(10) & strEmailAddress)
+        strBody = Replace(strBody, "##BILLPHONE##", strHome & vbCrLf & strEmailAddress)
         If Not strAddress2 = "" Then
-            strBody = Replace(strBody, "##ADDRESS2##", strAddress2 & Chr(13) & Chr(10))
+            strBody = Replace(strBody, "##ADDRESS2##", strAddress2 & vbCrLf)
         Else
             strBody = Replace(strBody, "##ADDRESS2##", strAddress2)
         End If
