@@ -1,4 +1,4 @@
-' One short test for each job of ../shared/JOBS.md, through Form2 as the program joins it.
+' One short test for each of the program's jobs, through Form2 as the program joins it.
 
 Public Class JobTests
     Inherits ShopTest
@@ -8,7 +8,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J01_DailyRunShipsMailsReportsAndEnds()
+    Public Sub DailyRunShipsMailsReportsAndEnds()
         AddOrder(1, "FDXG", strShipDate:="2026-12-15")
         AddItem(1, "Pecan Pie", 2)
         AddShipment(11, 1, 10)
@@ -26,7 +26,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J02_BatchBuysOneLabelPerShipmentsRowAndRecordsIt()
+    Public Sub BatchBuysOneLabelPerShipmentsRowAndRecordsIt()
         ' The batch needs two pooled connections, its order reader's and the one each helper
         ' opens and closes, so a helper that keeps its own makes the next one wait and fail.
         Settings("ConnString") = Settings.ConnString & ";Max Pool Size=2;Connect Timeout=3"
@@ -48,7 +48,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J03_TrackingEmailIsFilledAndCopiedToStaff()
+    Public Sub TrackingEmailIsFilledAndCopiedToStaff()
         AddOrder(3, "FDXG", 2)
         AddShipment(31, 3, 10)
         RunStep("BatchShipments")
@@ -63,7 +63,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J04_PackingSheetListsShipToBillToItemsAndCarriesTheLabel()
+    Public Sub PackingSheetListsShipToBillToItemsAndCarriesTheLabel()
         AddOrder(4, "FDXG")
         AddItem(4, "Pecan Pie", 1)
         AddItem(4, "Apple Pie", 1)
@@ -77,7 +77,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J05_RefusedLabelIsMailedToSupportAndOrdersWithoutPackagesWait()
+    Public Sub RefusedLabelIsMailedToSupportAndOrdersWithoutPackagesWait()
         AddOrder(5, "FDXG", strZip:="3720")
         AddShipment(51, 5, 10)
         AddOrder(6, "FDXG")
@@ -89,7 +89,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J06_ExpressOrdersGoToThePartnerWhileGroundOrdersGetLabels()
+    Public Sub ExpressOrdersGoToThePartnerWhileGroundOrdersGetLabels()
         Settings.UsePelrorioAcctForExpress = "True"
         AddOrder(7, "FDXE", 6)
         AddItem(7, "Pecan Pie", 2)
@@ -107,7 +107,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J07_MorningRunMailsTheTentativeDailyShipSummary()
+    Public Sub MorningRunMailsTheTentativeDailyShipSummary()
         AddOrder(9, "FDXG", strShipDate:="2026-12-15")
         AddItem(9, "Pecan Pie", 3)
         AddShipment(91, 9, 10)
@@ -135,7 +135,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J08_DailyFedexAuditListsTodaysShippedOrders()
+    Public Sub DailyFedexAuditListsTodaysShippedOrders()
         AddOrder(12, "FDXG")
         AddOrder(13, "FDXG")
         AddOrder(14, "FDXG", strShipDate:=Format(Now.AddDays(-1), "yyyy-MM-dd"))
@@ -150,7 +150,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J09_DailyPaypalSummaryListsYesterdaysOrders()
+    Public Sub DailyPaypalSummaryListsYesterdaysOrders()
         AddOrder(15, "FDXG")
         AddItem(15, "Pecan Pie", 2)
         AddOrder(16, "FDXG")
@@ -165,7 +165,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J10_MonthlyReportsCoverThePreviousDaysMonth()
+    Public Sub MonthlyReportsCoverThePreviousDaysMonth()
         Dim dtmReported As Date = Now.AddDays(-1)
         AddOrder(17, "FDXG", strShipDate:=Format(dtmReported, "yyyy-MM-dd"))
         AddItem(17, "Pecan Pie", 2)
@@ -186,7 +186,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J11_LogAppendsEachStepWithItsTimeAndShowsIt()
+    Public Sub LogAppendsEachStepWithItsTimeAndShowsIt()
         RunStep("LogError", "first step")
         RunStep("LogError", "second step")
         Dim strLines() As String = File.ReadAllLines(Settings.ErrorDirectory)
@@ -198,7 +198,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub J12_BatchButtonRunsTheBatchAndClearEmptiesTheLog()
+    Public Sub BatchButtonRunsTheBatchAndClearEmptiesTheLog()
         AddOrder(19, "FDXG")
         AddShipment(191, 19, 10)
         Click(frm.btnBatch)
